@@ -39,7 +39,9 @@ Module ModGlobal
         Return MsgBox(Texte, Boutons Or Style, Titre)
     End Function
 
+    ' Gives the text box the focus with all its text selected.
     Public Sub GET_FOC(ByVal Texte As TextBox)
+        Texte.Focus()
         Texte.SelectionStart = 0
         Texte.SelectionLength = Len(Texte.Text)
     End Sub

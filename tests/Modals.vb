@@ -50,4 +50,22 @@ Friend Module Modals
         WinProf.My.MyProject.Forms.PROF1 = Nothing
         Return Answer(Sub() WinProf.My.MyProject.Forms.PROF1.Show(), {Login}.Concat(Replies).ToArray())
     End Function
+
+    ' A reply to the login dialog: types the school code, user name and password, then Command1; closes it if it stays.
+    Function Login(ByVal Code As String, ByVal User As String, ByVal Password As String) As Action(Of Form)
+        Return Sub(Window)
+                   Dim Dialog As INTERNET4 = Window
+                   Dialog.Text1.Text = Code
+                   Dialog.Text2.Text = User
+                   Dialog.Text3.Text = Password
+                   Dialog.Command1.PerformClick()
+                   If Not Dialog.IsDisposed Then Dialog.Close()
+               End Sub
+    End Function
+
+    ' The seeded teacher of stubs/Site logged in.
+    Function LoggedIn() As PROF1
+        StartProf1(Login("16001", "ahmed", "azerty1"))
+        Return WinProf.My.MyProject.Forms.PROF1
+    End Function
 End Module
