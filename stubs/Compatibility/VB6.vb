@@ -4,8 +4,9 @@
 Namespace VB6
 
     Public Module Support
-        ' As VB6's Format: a numeric string is formatted as the number it holds.
+        ' As VB6's Format: a numeric string is formatted as the number it holds, an empty one stays empty.
         Public Function Format(ByVal Expression As Object, Optional ByVal Style As String = "") As String
+            If TypeOf Expression Is String AndAlso Len(Expression) = 0 Then Return ""
             If TypeOf Expression Is String AndAlso IsNumeric(Expression) Then Expression = CDbl(Expression)
             Return Strings.Format(Expression, Style)
         End Function

@@ -223,6 +223,6 @@ Class Table
     End Sub
 
     Sub Save()
-        File.WriteAllLines(FileName, Rows.Select(Function(R) String.Join(vbTab, R)), Encoding.UTF8)
+        File.WriteAllLines(FileName, Rows.Select(Function(R) String.Join(vbTab, R)), New UTF8Encoding(False))
     End Sub
 End Class
