@@ -73,7 +73,7 @@ Public Class DEVOIR
         Label3.Text = PROF1.OpenFile1.FileName()
         ANB1 = Len(Label3.Text)
         While ANB1 >= 1
-            If Mid(Label3.Text, ANB1, 1) = "\" Then
+            If Mid(Label3.Text, ANB1, 1) = IO.Path.DirectorySeparatorChar Then
                 Label3.Tag = Mid(Label3.Text, ANB1 + 1)
                 Exit While
             End If
@@ -522,7 +522,7 @@ Public Class DEVOIR
                 My.Application.DoEvents()
                 ACHAINE1 = TABLE1.CurrentRow.Cells(4).Tag
                 ACHAINE5 = PROF1.SaveFile1.FileName
-                WebClient2.Credentials = New System.Net.NetworkCredential("epreuves@files.example ", Mps_epreuves)
+                WebClient2.Credentials = New System.Net.NetworkCredential("epreuves@files.example", Mps_epreuves)
                 WebClient2.DownloadFileAsync(New Uri("ftp://files.example/" & ACHAINE1), ACHAINE5)
                 ANB1 = 0
                 Do While WebClient2.IsBusy

@@ -26,7 +26,7 @@ Module Site
         Directory.CreateDirectory(Files)
         Marks = New Table(Path.Combine(Data, "marks.txt"))
         Sent = New Table(Path.Combine(Data, "sent.txt"))
-        Entries = New Table(Path.Combine(Data, "entries.txt"))
+        Entries = New Table(Path.Combine(Data, "entries.txt"), Path.Combine(Seed, "entries.txt"))
         Dim Listener As New HttpListener
         Listener.Prefixes.Add(If(Args.Length > 1, Args(1), "http://*:80/"))
         Listener.Start()
@@ -198,9 +198,10 @@ Class Table
     ReadOnly FileName As String
     Public ReadOnly Rows As List(Of String())
 
-    Sub New(ByVal FileName As String)
+    ' A table starts from its seed, if any, until it has a file of its own.
+    Sub New(ByVal FileName As String, Optional ByVal Seed As String = Nothing)
         Me.FileName = FileName
-        Rows = If(File.Exists(FileName), Read(FileName, vbTab), New List(Of String()))
+        Rows = If(File.Exists(FileName), Read(FileName, vbTab), If(Seed Is Nothing, New List(Of String()), Read(Seed, "|"c)))
     End Sub
 
     Shared Function Read(ByVal FileName As String, ByVal Separator As Char) As List(Of String())

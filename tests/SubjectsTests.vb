@@ -1,0 +1,86 @@
+Imports System.IO
+
+Public Class SubjectsTests
+    ' The subjects window as PROF1 opens it after the seeded teacher's login, on the first level.
+    Private Shared Function OpenSubjects() As DEVOIR
+        Dim Main As PROF1 = LoggedIn()
+        Answer(Sub() Main.Button2.PerformClick())
+        Return WinProf.My.MyProject.Forms.DEVOIR
+    End Function
+
+    ' A reply to a file dialog of PROF1 that types this file's name and presses its Open or Save button.
+    Private Shared Function Choose(ByVal Dialog As FileDialog, ByVal FileName As String) As Action(Of Form)
+        Return Sub(Window)
+                   Dim Field = Function(Name As String) GetType(FileDialog).GetField(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Dialog)
+                   Field("fileNameComboBox").Text = FileName
+                   Field("openSaveButton").PerformClick()
+               End Sub
+    End Function
+
+    Private Shared Function Row(ByVal Subjects As DEVOIR, ByVal Content As String) As DataGridViewRow
+        Return Subjects.TABLE1.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(R) CStr(R.Cells(2).Value) = Content)
+    End Function
+
+    <Fact>
+    Public Sub A_New_Subject_Is_Uploaded_Listed_And_Downloaded_Again()
+        Dim Subjects = OpenSubjects(), Main = WinProf.My.MyProject.Forms.PROF1
+        Dim Content As String = "سلسلة " & New Random().Next(100000)
+        Dim Upload As String = Path.Combine(Path.GetTempPath(), "سلسلة.txt"), Download As String = Upload & ".down"
+        File.WriteAllText(Upload, Content & " - تمرين 1")
+        Subjects.Button6.PerformClick()
+        Subjects.ComboBox3.SelectedIndex = 0
+        Subjects.TextBox2.Text = Content
+        Answer(Sub() Subjects.Button3.PerformClick(), Choose(Main.OpenFile1, Upload))
+        Assert.Equal("سلسلة.txt", Subjects.Label3.Tag)
+        Dim Texts = Answer(Sub() Subjects.Button2.PerformClick(), Press(DialogResult.OK))
+        Assert.Equal({"تم إرسال المعلومات بنجاح"}, Texts)
+        Dim Entry = Row(Subjects, Content)
+        Assert.Equal("رياضيات", Entry.Cells(1).Value)
+        Assert.Equal("سلسلة.txt", Entry.Cells(3).Value)
+        Dim FtpName As String = Entry.Cells(3).Tag
+        Assert.Equal("ex101" & Entry.Cells(0).Tag & ".txt", FtpName)
+        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "data", "files", FtpName)))
+        Assert.True(Main.Enabled)
+
+        Subjects.TABLE1.CurrentCell = Entry.Cells(3)
+        File.Delete(Download)
+        Texts = Answer(Sub() Subjects.TABLE1.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Subjects.TABLE1, {EventArgs.Empty}),
+                       Choose(Main.SaveFile1, Download), Press(DialogResult.OK), Press(DialogResult.No))
+        Assert.Equal({"", "تم تحميل موضوع " & Download & " بنجاح ", "هل تريد فتح الملف المحمل ؟"}, Texts)
+        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Download))
+
+        File.WriteAllText(Upload, Content & " - الحل")
+        Answer(Sub() Subjects.Button9.PerformClick(), Choose(Main.OpenFile1, Upload))
+        Entry = Row(Subjects, Content)
+        Assert.Equal("co101" & Entry.Cells(0).Tag & ".txt", Entry.Cells(4).Tag)
+        Assert.Equal("أحمد بن علي - ثانوية الأمير عبد القادر", Entry.Cells(6).Tag)
+        Subjects.TABLE1.CurrentCell = Entry.Cells(4)
+        File.Delete(Download)
+        Answer(Sub() Subjects.TABLE1.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Subjects.TABLE1, {EventArgs.Empty}),
+               Choose(Main.SaveFile1, Download), Press(DialogResult.OK), Press(DialogResult.No))
+        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Download))
+        Subjects.Close()
+    End Sub
+
+    <Fact>
+    Public Sub Another_Teachers_Entry_Cannot_Be_Edited_Nor_Shown_With_Own_Subjects()
+        Dim Subjects = OpenSubjects()
+        Subjects.TABLE1.CurrentCell = Row(Subjects, "تمارين في المادة والطاقة").Cells(0)
+        Dim Texts = Answer(Sub() Subjects.Button10.PerformClick(), Press(DialogResult.OK))
+        Assert.Equal({"لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع"}, Texts)
+        Assert.False(Subjects.Panel1.Visible)
+        Subjects.CheckBox1.Checked = True
+        Assert.Null(Row(Subjects, "تمارين في المادة والطاقة"))
+        Subjects.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A_Send_With_No_Content_Is_Refused()
+        Dim Subjects = OpenSubjects()
+        Subjects.Button6.PerformClick()
+        Subjects.TextBox2.Text = "  "
+        Dim Texts = Answer(Sub() Subjects.Button2.PerformClick(), Press(DialogResult.OK))
+        Assert.Equal({"حدد المحتوى"}, Texts)
+        Subjects.Close()
+    End Sub
+End Class
