@@ -39,5 +39,6 @@ Public Class Labclas
         Return Clfrm.Text
     End Function
     Public Sub SetLabForColor(ByVal Value As Color)
+        Clfrm.ForeColor = Value
     End Sub
 End Class

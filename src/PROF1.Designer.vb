@@ -29,6 +29,9 @@ Partial Class PROF1
         Me.WebClient1 = New System.Net.WebClient
         Me.OpenFile1 = New System.Windows.Forms.OpenFileDialog
         Me.SaveFile1 = New System.Windows.Forms.SaveFileDialog
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Label1
@@ -44,9 +47,9 @@ Partial Class PROF1
         '
         'Label2
         '
-        Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(12, 36)
+        Me.Label2.Location = New System.Drawing.Point(8, 66)
         Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(160, 22)
         Me.Label2.TabIndex = 1
         '
         'ComboBox2
@@ -83,10 +86,22 @@ Partial Class PROF1
         '
         Me.WebBrowser1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.WebBrowser1.Location = New System.Drawing.Point(0, 64)
+        Me.WebBrowser1.Location = New System.Drawing.Point(0, 94)
         Me.WebBrowser1.Name = "WebBrowser1"
-        Me.WebBrowser1.Size = New System.Drawing.Size(784, 498)
+        Me.WebBrowser1.Size = New System.Drawing.Size(784, 468)
         Me.WebBrowser1.TabIndex = 5
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Location = New System.Drawing.Point(8, 30)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(160, 30)
+        Me.PictureBox1.TabStop = False
+        '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        Me.Timer1.Interval = 200
         '
         'WebClient1
         '
@@ -99,6 +114,7 @@ Partial Class PROF1
         Me.BackColor = System.Drawing.Color.Azure
         Me.ClientSize = New System.Drawing.Size(784, 562)
         Me.Controls.Add(Me.WebBrowser1)
+        Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.Button2)
         Me.Controls.Add(Me.Button1)
         Me.Controls.Add(Me.ComboBox2)
@@ -108,6 +124,7 @@ Partial Class PROF1
         Me.RightToLeft = System.Windows.Forms.RightToLeft.Yes
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "WinProf"
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -121,4 +138,6 @@ Partial Class PROF1
     Friend WithEvents WebClient1 As System.Net.WebClient
     Friend WithEvents OpenFile1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents SaveFile1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
 End Class
