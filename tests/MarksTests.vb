@@ -1,9 +1,7 @@
 Public Class MarksTests
     ' The marks window as PROF1 opens it after the seeded teacher's login, on the first class.
     Private Shared Function OpenMarks() As HtmlForm
-        Dim Main As PROF1 = LoggedIn()
-        Answer(Sub() Main.Button1.PerformClick())
-        Return WinProf.My.MyProject.Forms.HtmlForm
+        Return OpenedBy(Of HtmlForm)(Function(Main) Main.Button1)
     End Function
 
     Private Shared Function Column(ByVal Marks As HtmlForm, ByVal Index As Integer) As String()

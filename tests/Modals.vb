@@ -63,6 +63,13 @@ Friend Module Modals
                End Sub
     End Function
 
+    ' The window that a button of PROF1 opens after the seeded teacher's login.
+    Function OpenedBy(Of T As Form)(ByVal Button As Func(Of PROF1, Button)) As T
+        Dim Main As PROF1 = LoggedIn()
+        Answer(Sub() Button(Main).PerformClick())
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
     ' The seeded teacher of stubs/Site logged in.
     Function LoggedIn() As PROF1
         StartProf1(Login("16001", "ahmed", "azerty1"))

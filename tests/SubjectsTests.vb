@@ -3,9 +3,7 @@ Imports System.IO
 Public Class SubjectsTests
     ' The subjects window as PROF1 opens it after the seeded teacher's login, on the first level.
     Private Shared Function OpenSubjects() As DEVOIR
-        Dim Main As PROF1 = LoggedIn()
-        Answer(Sub() Main.Button2.PerformClick())
-        Return WinProf.My.MyProject.Forms.DEVOIR
+        Return OpenedBy(Of DEVOIR)(Function(Main) Main.Button2)
     End Function
 
     ' A reply to a file dialog of PROF1 that types this file's name and presses its Open or Save button.
