@@ -61,6 +61,27 @@ Public Class SubjectsTests
     End Sub
 
     <Fact>
+    Public Sub An_Own_Entry_Is_Edited_And_Its_File_Replaced()
+        Dim Subjects = OpenSubjects(), Main = WinProf.My.MyProject.Forms.PROF1
+        Dim Upload As String = Path.Combine(Path.GetTempPath(), "بديل.pdf")
+        File.WriteAllText(Upload, "نسخة " & New Random().Next(100000))
+        Subjects.CheckBox1.Checked = True
+        Dim Entry = Subjects.TABLE1.Rows(0)
+        Dim Content As String = "معدل " & New Random().Next(100000)
+        Subjects.TABLE1.CurrentCell = Entry.Cells(0)
+        Subjects.Button10.PerformClick()
+        Assert.Equal(Entry.Cells(2).Value, Subjects.TextBox2.Text)
+        Subjects.TextBox2.Text = Content
+        Assert.Equal({"تم إرسال المعلومات بنجاح"}, Answer(Sub() Subjects.Button2.PerformClick(), Press(DialogResult.OK)))
+        Assert.Equal(Content, Entry.Cells(2).Value)
+        Answer(Sub() Subjects.Button7.PerformClick(), Choose(Main.OpenFile1, Upload))
+        Entry = Row(Subjects, Content)
+        Assert.Equal("بديل.pdf", Entry.Cells(3).Value)
+        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "data", "files", Entry.Cells(3).Tag)))
+        Subjects.Close()
+    End Sub
+
+    <Fact>
     Public Sub Another_Teachers_Entry_Cannot_Be_Edited_Nor_Shown_With_Own_Subjects()
         Dim Subjects = OpenSubjects()
         Subjects.TABLE1.CurrentCell = Row(Subjects, "تمارين في المادة والطاقة").Cells(0)
