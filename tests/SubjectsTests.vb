@@ -15,6 +15,16 @@ Public Class SubjectsTests
                End Sub
     End Function
 
+    ' A file on the root of the files.example FTP stand-in.
+    Private Shared Function OnFtpRoot(ByVal Name As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "data", "files", Name)
+    End Function
+
+    ' A double click of the user on the table's current cell.
+    Private Shared Sub DoubleClick(ByVal Table As DataGridView)
+        Table.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Table, {EventArgs.Empty})
+    End Sub
+
     Private Shared Function Row(ByVal Subjects As DEVOIR, ByVal Content As String) As DataGridViewRow
         Return Subjects.TABLE1.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(R) CStr(R.Cells(2).Value) = Content)
     End Function
@@ -37,12 +47,12 @@ Public Class SubjectsTests
         Assert.Equal("سلسلة.txt", Entry.Cells(3).Value)
         Dim FtpName As String = Entry.Cells(3).Tag
         Assert.Equal("ex101" & Entry.Cells(0).Tag & ".txt", FtpName)
-        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "data", "files", FtpName)))
+        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(OnFtpRoot(FtpName)))
         Assert.True(Main.Enabled)
 
         Subjects.TABLE1.CurrentCell = Entry.Cells(3)
         File.Delete(Download)
-        Texts = Answer(Sub() Subjects.TABLE1.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Subjects.TABLE1, {EventArgs.Empty}),
+        Texts = Answer(Sub() DoubleClick(Subjects.TABLE1),
                        Choose(Main.SaveFile1, Download), Press(DialogResult.OK), Press(DialogResult.No))
         Assert.Equal({"", "تم تحميل موضوع " & Download & " بنجاح ", "هل تريد فتح الملف المحمل ؟"}, Texts)
         Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Download))
@@ -54,7 +64,7 @@ Public Class SubjectsTests
         Assert.Equal("أحمد بن علي - ثانوية الأمير عبد القادر", Entry.Cells(6).Tag)
         Subjects.TABLE1.CurrentCell = Entry.Cells(4)
         File.Delete(Download)
-        Answer(Sub() Subjects.TABLE1.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Subjects.TABLE1, {EventArgs.Empty}),
+        Answer(Sub() DoubleClick(Subjects.TABLE1),
                Choose(Main.SaveFile1, Download), Press(DialogResult.OK), Press(DialogResult.No))
         Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Download))
         Subjects.Close()
@@ -77,7 +87,7 @@ Public Class SubjectsTests
         Answer(Sub() Subjects.Button7.PerformClick(), Choose(Main.OpenFile1, Upload))
         Entry = Row(Subjects, Content)
         Assert.Equal("بديل.pdf", Entry.Cells(3).Value)
-        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs", "data", "files", Entry.Cells(3).Tag)))
+        Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(OnFtpRoot(Entry.Cells(3).Tag)))
         Subjects.Close()
     End Sub
 
