@@ -25,6 +25,14 @@ Public Class SubjectsTests
         Table.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Table, {EventArgs.Empty})
     End Sub
 
+    ' A subject file of a real subject's size: its content line, then 40 KB of random bytes.
+    Private Shared Sub WriteSubject(ByVal FileName As String, ByVal Line As String)
+        Dim Rest(40959) As Byte
+        Dim Random As New Random()
+        Random.NextBytes(Rest)
+        File.WriteAllBytes(FileName, Text.Encoding.UTF8.GetBytes(Line & vbLf).Concat(Rest).ToArray())
+    End Sub
+
     Private Shared Function Row(ByVal Subjects As DEVOIR, ByVal Content As String) As DataGridViewRow
         Return Subjects.TABLE1.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(R) CStr(R.Cells(2).Value) = Content)
     End Function
@@ -34,7 +42,7 @@ Public Class SubjectsTests
         Dim Subjects = OpenSubjects(), Main = WinProf.My.MyProject.Forms.PROF1
         Dim Content As String = "سلسلة " & New Random().Next(100000)
         Dim Upload As String = Path.Combine(Path.GetTempPath(), "سلسلة.txt"), Download As String = Upload & ".down"
-        File.WriteAllText(Upload, Content & " - تمرين 1")
+        WriteSubject(Upload, Content & " - تمرين 1")
         Subjects.Button6.PerformClick()
         Subjects.ComboBox3.SelectedIndex = 0
         Subjects.TextBox2.Text = Content
@@ -57,7 +65,7 @@ Public Class SubjectsTests
         Assert.Equal({"", "تم تحميل موضوع " & Download & " بنجاح ", "هل تريد فتح الملف المحمل ؟"}, Texts)
         Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(Download))
 
-        File.WriteAllText(Upload, Content & " - الحل")
+        WriteSubject(Upload, Content & " - الحل")
         Answer(Sub() Subjects.Button9.PerformClick(), Choose(Main.OpenFile1, Upload))
         Entry = Row(Subjects, Content)
         Assert.Equal("co101" & Entry.Cells(0).Tag & ".txt", Entry.Cells(4).Tag)
