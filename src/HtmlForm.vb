@@ -43,6 +43,7 @@ Friend Class HtmlForm
         Dim Params As Array
         postArray = System.Text.Encoding.UTF8.GetBytes("sel=6&classe=" & CLASSES.Classe & "&matier=" & CLASSES.Matier & "&code=" & Codenat & "&numprf=" & NUMERO)
         Dim Resp As Byte() = WebClient1.UploadData(URL, postArray)
+        If Resp Is Nothing Then Resp = New Byte() {} : ERREUR("خطأ", "خطأ في الإتصال بالموقع", 16)
         ACHAINE1 = Encoding.Default.GetString(Resp)
         Drray = Split(System.Text.Encoding.UTF8.GetString(Resp), "DFXZ")
         TABLE1.Rows.Clear()
@@ -111,6 +112,7 @@ Friend Class HtmlForm
         URL = Scolarite & "noteprof.php"
         postArray = System.Text.Encoding.UTF8.GetBytes("sel=5&classe=" & CLASSES.Classe & "&matier=" & CLASSES.Matier & "&code=" & Codenat & "&sem=" & ComboBox1.SelectedIndex & "&numprf=" & NUMERO)
         Dim Resp As Byte() = WebClient1.UploadData(URL, postArray)
+        If Resp Is Nothing Then ERREUR("خطأ", "خطأ في الإتصال بالموقع", 16) : Exit Sub
         ACHAINE1 = Encoding.Default.GetString(Resp)
         ComboBox2_SelectedIndexChanged(ComboBox2, Nothing)
         ERREUR("جلب", "تم مسح و إعادة جلب التلاميذ", 64)

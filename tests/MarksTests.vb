@@ -46,6 +46,20 @@ Public Class MarksTests
     End Sub
 
     <Fact>
+    Public Sub A_Class_That_The_Site_Fails_To_Send_Leaves_No_Marks_Of_The_Class_Before()
+        Dim Marks = OpenedBy(Of HtmlForm)(Function(Main)
+                                              Main.ComboBox2.Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem("السنة 3 آداب  المادة  رياضيات", 99))
+                                              Return Main.Button1
+                                          End Function)
+        Assert.Equal(3, Marks.TABLE1.Rows.Count)
+        Dim Texts = Answer(Sub() Marks.ComboBox2.SelectedIndex = 2, Press(DialogResult.OK))
+        Assert.Equal({"خطأ في الإتصال بالموقع"}, Texts)
+        Assert.Equal(0, Marks.TABLE1.Rows.Count)
+        Assert.True(Marks.ComboBox2.Enabled)
+        Marks.Close()
+    End Sub
+
+    <Fact>
     Public Sub A_Mark_Over_20_Becomes_0_With_Its_Message()
         Dim Marks = OpenMarks()
         Dim Texts = Answer(Sub()
