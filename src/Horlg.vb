@@ -8,12 +8,15 @@ Public Class Horlg
         ' A 3D border leaves 5 fewer pixels of digit height.
         If Pic.BorderStyle = BorderStyle.Fixed3D Then : Cdr3D = Pic.Height - 5 : Else : Cdr3D = Pic.Height : End If
         ' Draws at most once per new second, so polling faster costs nothing.
-        If Orlg1 = Val(Support.Format(Now.Second, "00")) Then : Exit Sub : End If
-        Orlg1 = Val(Support.Format(Now.Second, "00"))
+        ' One reading of the clock, so that hour, minute and second agree.
+        Dim Instant As Date = Now
+        If Orlg1 = Val(Support.Format(Instant.Second, "00")) Then : Exit Sub : End If
+        Orlg1 = Val(Support.Format(Instant.Second, "00"))
+        If Pic.Image IsNot Nothing Then Pic.Image.Dispose()
         Pic.Image = My.Resources.noir
         Indice = WhitDigit : X1 = 0 : X2 = 0
         '#######  Hear #######
-        Dim Hr As String = Support.Format(Now.Hour, "00")
+        Dim Hr As String = Support.Format(Instant.Hour, "00")
         Dim Val1 As Integer = Mid$(Hr, 1, 1) : SetDigit(Val1, Indice * 0, Indice, Pic)
         SetDigit(Val1, Indice * 0, Indice, Pic)
         ' Strip index 11 is drawn between groups; X1 shifts later slots left to close gaps.
@@ -21,13 +24,13 @@ Public Class Horlg
         '################
         X1 = -6
         '#######  Minut #######.
-        Hr = Support.Format(Now.Minute, "00")
+        Hr = Support.Format(Instant.Minute, "00")
         Val1 = Mid$(Hr, 1, 1) : SetDigit(Val1, Indice * 3, Indice, Pic)
         Val1 = Mid$(Hr, 2, 1) : SetDigit(Val1, Indice * 4, Indice, Pic) : X1 = -6 : SetDigit(11, Indice * 5, Indice, Pic)
         '################
         X1 = -14
         '#######  Second  #######.
-        Hr = Support.Format(Now.Second, "00")
+        Hr = Support.Format(Instant.Second, "00")
         Val1 = Mid$(Hr, 1, 1) : SetDigit(Val1, Indice * 6, Indice, Pic)
         Val1 = Mid$(Hr, 2, 1) : SetDigit(Val1, Indice * 7, Indice, Pic)
         '################
@@ -36,8 +39,10 @@ Public Class Horlg
     'Leb Assatrat
     '
     Private Sub SetDigit(ByVal Xsource As Integer, ByVal Xdest As Integer, ByVal Whid2 As Integer, ByVal PictureBox1 As PictureBox)
-        DD.Width = My.Resources.bleu.Width
-        DD.Height = My.Resources.bleu.Height
+        Using Bleu As Bitmap = My.Resources.bleu
+            DD.Width = Bleu.Width
+            DD.Height = Bleu.Height
+        End Using
         ' rouge1 for seconds 0–20, vert for 21–40, bleu otherwise.
         Select Case Val(Support.Format(Now.Second, "00"))
             Case 0 To 20
@@ -57,6 +62,7 @@ Public Class Horlg
         ' Slot n starts at n × WhitDigit + X1; width 20 puts slot 3 at 60 − 6 = 54.
         Dim DrawDest2 As New Rectangle(Xdest + X1, 0, Whid2, Cdr3D)
         Grap.DrawImage(Cod1, DrawDest2, DrawSource2, GraphicsUnit.Pixel)
+        Grap.Dispose() : Cod1.Dispose() : DD.Image.Dispose() : PictureBox1.Image.Dispose()
         PictureBox1.Image = Cod2
     End Sub
     Private Function GetCord(ByVal Value As Integer) As Integer

@@ -31,6 +31,8 @@ Public Class StartTests
         Threading.Thread.Sleep(1000)
         Clock.GetHeureDigit(Picture, 20)
         Assert.NotSame(First, Picture.Image)
+        ' The picture that the new second replaced is released.
+        Assert.Throws(Of ArgumentException)(Function() First.Width)
     End Sub
 
     <Fact>
