@@ -19,6 +19,7 @@ Public Class Form2
         Dim imgAttr As New ImageAttributes
         imgAttr.SetColorKey(bmp.GetPixel(0, 0), bmp.GetPixel(0, 0))
         e.Graphics.DrawImage(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height), 0, 0, bmp.Width, bmp.Height, GraphicsUnit.Pixel, imgAttr)
+        imgAttr.Dispose()
         Return
     End Sub
 

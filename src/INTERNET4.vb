@@ -6,7 +6,7 @@ Friend Class INTERNET4
 	
 	Private Sub Command1_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles Command1.Click
 		On Error Resume Next
-		Text1.text = Val(Text1.text)
+		If Len(Trim(Text1.text)) > 0 Then Text1.text = Val(Text1.text)
 		If Len(Trim(Text1.text)) = 0 Then
 			Call ERREUR("خطأ", "حدد رمز المؤسسة", 16)
 			Call GET_FOC(Text1)
