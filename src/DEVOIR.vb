@@ -112,7 +112,8 @@ Public Class DEVOIR
             WebClient1.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
             URL = Scolarite & "epreuves.php"
             ANB1 = Val(TABLE1.CurrentRow.Cells(0).Tag.ToString)
-            Me.postArray = System.Text.Encoding.GetEncoding(1256).GetBytes("sel=8&numero=" & ANB1 & "&contu=" & TextBox2.Text & "&matier=" & ComboBox3.Text & "&branche=" & Me.ComboBox4.Text)
+            Me.postArray = System.Text.Encoding.GetEncoding(1256).GetBytes("sel=8&numero=" & ANB1 & "&contu=" & System.Web.HttpUtility.UrlEncode(TextBox2.Text, Encoding.GetEncoding(1256)) & "&matier=" & ComboBox3.Text & "&branche=" & Me.ComboBox4.Text)
+            Me.responseArray = Nothing : ACHAINE1 = ""
             Me.responseArray = WebClient1.UploadData(URL, postArray)
             ACHAINE1 = System.Text.Encoding.Default.GetString(responseArray)
             If InStr(ACHAINE1, "BINEALI19959", CompareMethod.Text) > 0 Then ERREUR("إرسال", "تم إرسال المعلومات بنجاح", 64) Else ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
@@ -139,6 +140,7 @@ Public Class DEVOIR
         ANB3 = InStr(ACHAINE1, "BIEN") + 4
         ANB4 = InStr(ACHAINE1, "ALI598")
         ANB4 = Val(Mid(ACHAINE1, ANB3, ANB4 - ANB3))
+        If ANB4 = 0 Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16) : Ena(True) : Exit Sub
         If Val(Button6.Tag) = 0 Then
             ANB3 = 0
             ACHAINE5 = "ex" & NUMERO & ANB4 & "." & ACHAINE2
@@ -164,13 +166,16 @@ Public Class DEVOIR
                 ANB1 = 0
             End If
         End While
+        ANB7 = 0 : GetSizeFill()
+        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16) : Panel2.Visible = False : Ena(True) : Exit Sub
         Jauge2.Value = Jauge2.Maximum
         Label4.Text = ""
         WebClient1.Headers.Clear()
         WebClient1.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
         URL = Scolarite & "epreuves.php"
-        ACHAINE5 = "sel=3&numprof=" & NUMERO & "&branche=" & ComboBox4.Text & "&matier=" & ComboBox3.Text & "&fic=" & ACHAINE5 & "&code=" & Codenat & "&contu=" & TextBox2.Text & "&nomprof=" & PROF1.Label1.Tag & " - " & LYCEE & "&nmilf=" & Label3.Tag
+        ACHAINE5 = "sel=3&numprof=" & NUMERO & "&branche=" & ComboBox4.Text & "&matier=" & ComboBox3.Text & "&fic=" & ACHAINE5 & "&code=" & Codenat & "&contu=" & System.Web.HttpUtility.UrlEncode(TextBox2.Text, Encoding.GetEncoding(1256)) & "&nomprof=" & PROF1.Label1.Tag & " - " & LYCEE & "&nmilf=" & System.Web.HttpUtility.UrlEncode(Label3.Tag, Encoding.GetEncoding(1256))
         Me.postArray = System.Text.Encoding.GetEncoding(1256).GetBytes(ACHAINE5)
+        Me.responseArray = Nothing : ACHAINE1 = ""
         Me.responseArray = WebClient1.UploadData(URL, postArray)
         ACHAINE1 = System.Text.Encoding.Default.GetString(responseArray)
         If InStr(ACHAINE1, "BINEALI19959", CompareMethod.Text) > 0 Then ERREUR("إرسال", "تم إرسال المعلومات بنجاح", 64) Else ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
@@ -358,7 +363,7 @@ Public Class DEVOIR
         WebClient1.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
         URL = Scolarite & "epreuves.php"
         ANB1 = Val(TABLE1.CurrentRow.Cells(0).Tag.ToString)
-        postArray = System.Text.Encoding.GetEncoding(1256).GetBytes("sel=6&numero=" & ANB1 & "&nintr=" & ACHAINE5 & "&lib=" & Label3.Tag & "")
+        postArray = System.Text.Encoding.GetEncoding(1256).GetBytes("sel=6&numero=" & ANB1 & "&nintr=" & ACHAINE5 & "&lib=" & System.Web.HttpUtility.UrlEncode(Label3.Tag, Encoding.GetEncoding(1256)) & "")
         Me.responseArray = WebClient1.UploadData(URL, postArray)
 
         '------------------------------------------------------------ Ajoute nom fichier
@@ -381,6 +386,8 @@ Public Class DEVOIR
                 ANB1 = 0
             End If
         End While
+        ANB7 = 0 : GetSizeFill()
+        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
         Jauge2.Value = Jauge2.Maximum
 
         '--------------------------------------------------------------------------------------
@@ -421,7 +428,7 @@ Public Class DEVOIR
         WebClient1.Headers.Add("Content-Type", "application/x-www-form-urlencoded")
         URL = Scolarite & "epreuves.php"
         ANB1 = Val(TABLE1.CurrentRow.Cells(0).Tag.ToString)
-        Me.postArray = System.Text.Encoding.GetEncoding(1256).GetBytes("sel=7&numero=" & ANB1 & "&nintr=" & ACHAINE5 & "&lib=" & Label3.Tag & "&nomcort=" & PROF1.Label1.Tag & " - " & LYCEE)
+        Me.postArray = System.Text.Encoding.GetEncoding(1256).GetBytes("sel=7&numero=" & ANB1 & "&nintr=" & ACHAINE5 & "&lib=" & System.Web.HttpUtility.UrlEncode(Label3.Tag, Encoding.GetEncoding(1256)) & "&nomcort=" & PROF1.Label1.Tag & " - " & LYCEE)
         Me.responseArray = WebClient1.UploadData(URL, postArray)
 
 
@@ -445,6 +452,8 @@ Public Class DEVOIR
                 ANB1 = 0
             End If
         End While
+        ANB7 = 0 : GetSizeFill()
+        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
         Jauge2.Value = Jauge2.Maximum
 
         '--------------------------------------------------------------------------------------
@@ -523,7 +532,7 @@ Public Class DEVOIR
                 ACHAINE1 = TABLE1.CurrentRow.Cells(4).Tag
                 ACHAINE5 = PROF1.SaveFile1.FileName
                 WebClient2.Credentials = New System.Net.NetworkCredential("epreuves@files.example", Mps_epreuves)
-                WebClient2.DownloadFileAsync(New Uri("ftp://files.example/" & ACHAINE1), ACHAINE5)
+                WebClient2.DownloadFileAsync(New Uri(FTP_C & ACHAINE1), ACHAINE5)
                 ANB1 = 0
                 Do While WebClient2.IsBusy
                     System.Windows.Forms.Application.DoEvents()

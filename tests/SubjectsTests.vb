@@ -40,19 +40,19 @@ Public Class SubjectsTests
     <Fact>
     Public Sub A_New_Subject_Is_Uploaded_Listed_And_Downloaded_Again()
         Dim Subjects = OpenSubjects(), Main = WinProf.My.MyProject.Forms.PROF1
-        Dim Content As String = "سلسلة " & New Random().Next(100000)
-        Dim Upload As String = Path.Combine(Path.GetTempPath(), "سلسلة.txt"), Download As String = Upload & ".down"
+        Dim Content As String = "سلسلة 1+1=2 & " & New Random().Next(100000)
+        Dim Upload As String = Path.Combine(Path.GetTempPath(), "سلسلة 1+1&2.txt"), Download As String = Upload & ".down"
         WriteSubject(Upload, Content & " - تمرين 1")
         Subjects.Button6.PerformClick()
         Subjects.ComboBox3.SelectedIndex = 0
         Subjects.TextBox2.Text = Content
         Answer(Sub() Subjects.Button3.PerformClick(), Choose(Main.OpenFile1, Upload))
-        Assert.Equal("سلسلة.txt", Subjects.Label3.Tag)
+        Assert.Equal("سلسلة 1+1&2.txt", Subjects.Label3.Tag)
         Dim Texts = Answer(Sub() Subjects.Button2.PerformClick(), Press(DialogResult.OK))
         Assert.Equal({"تم إرسال المعلومات بنجاح"}, Texts)
         Dim Entry = Row(Subjects, Content)
         Assert.Equal("رياضيات", Entry.Cells(1).Value)
-        Assert.Equal("سلسلة.txt", Entry.Cells(3).Value)
+        Assert.Equal("سلسلة 1+1&2.txt", Entry.Cells(3).Value)
         Dim FtpName As String = Entry.Cells(3).Tag
         Assert.Equal("ex101" & Entry.Cells(0).Tag & ".txt", FtpName)
         Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(OnFtpRoot(FtpName)))
@@ -81,11 +81,11 @@ Public Class SubjectsTests
     <Fact>
     Public Sub An_Own_Entry_Is_Edited_And_Its_File_Replaced()
         Dim Subjects = OpenSubjects(), Main = WinProf.My.MyProject.Forms.PROF1
-        Dim Upload As String = Path.Combine(Path.GetTempPath(), "بديل.pdf")
+        Dim Upload As String = Path.Combine(Path.GetTempPath(), "بديل+1&2.pdf")
         File.WriteAllText(Upload, "نسخة " & New Random().Next(100000))
         Subjects.CheckBox1.Checked = True
         Dim Entry = Subjects.TABLE1.Rows(0)
-        Dim Content As String = "معدل " & New Random().Next(100000)
+        Dim Content As String = "معدل 1+1=2 & " & New Random().Next(100000)
         Subjects.TABLE1.CurrentCell = Entry.Cells(0)
         Subjects.Button10.PerformClick()
         Assert.Equal(Entry.Cells(2).Value, Subjects.TextBox2.Text)
@@ -94,7 +94,7 @@ Public Class SubjectsTests
         Assert.Equal(Content, Entry.Cells(2).Value)
         Answer(Sub() Subjects.Button7.PerformClick(), Choose(Main.OpenFile1, Upload))
         Entry = Row(Subjects, Content)
-        Assert.Equal("بديل.pdf", Entry.Cells(3).Value)
+        Assert.Equal("بديل+1&2.pdf", Entry.Cells(3).Value)
         Assert.Equal(File.ReadAllBytes(Upload), File.ReadAllBytes(OnFtpRoot(Entry.Cells(3).Tag)))
         Subjects.Close()
     End Sub
@@ -108,6 +108,29 @@ Public Class SubjectsTests
         Assert.False(Subjects.Panel1.Visible)
         Subjects.CheckBox1.Checked = True
         Assert.Null(Row(Subjects, "تمارين في المادة والطاقة"))
+        Subjects.Close()
+    End Sub
+
+    <Fact>
+    Public Sub A_Subject_Whose_File_The_Ftp_Server_Refuses_Is_Not_Registered()
+        Dim Subjects = OpenSubjects(), Main = WinProf.My.MyProject.Forms.PROF1
+        Dim Content As String = "مرفوض " & New Random().Next(100000)
+        Dim Upload As String = Path.Combine(Path.GetTempPath(), "مرفوض.txt")
+        WriteSubject(Upload, Content)
+        Subjects.Button6.PerformClick()
+        Subjects.TextBox2.Text = Content
+        Answer(Sub() Subjects.Button3.PerformClick(), Choose(Main.OpenFile1, Upload))
+        Dim Password As String = Mps_epreuves
+        Mps_epreuves = "wrong"
+        Try
+            Dim Texts = Answer(Sub() Subjects.Button2.PerformClick(), Press(DialogResult.OK))
+            Assert.Equal({"تم حصل خطأ أثناء النقل"}, Texts)
+        Finally
+            Mps_epreuves = Password
+        End Try
+        Subjects.Button5.PerformClick()
+        Assert.Null(Row(Subjects, Content))
+        Assert.True(Main.Enabled)
         Subjects.Close()
     End Sub
 

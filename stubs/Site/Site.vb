@@ -47,21 +47,21 @@ Module Site
         Loop
     End Sub
 
-    ' The fields of a query (Uri-escaped) or of a form body (plain text) as the client sends them.
-    Function Fields(ByVal Text As String, ByVal Escaped As Boolean) As Dictionary(Of String, String)
+    ' The fields of a query or of a form body, unescaped (%XX, + for a space) in the code page that they come in.
+    Function Fields(ByVal Text As String, ByVal Code As Encoding) As Dictionary(Of String, String)
         Dim Result As New Dictionary(Of String, String)
         For Each Pair As String In Text.Split("&"c)
             Dim Equal As Integer = Pair.IndexOf("="c)
             If Equal < 0 Then Continue For
-            Dim Value As String = Pair.Substring(Equal + 1)
-            Result(Pair.Substring(0, Equal)) = If(Escaped, Uri.UnescapeDataString(Value), Value)
+            Dim Value As Byte() = Code.GetBytes(Pair.Substring(Equal + 1))
+            Result(Pair.Substring(0, Equal)) = Code.GetString(WebUtility.UrlDecodeToBytes(Value, 0, Value.Length))
         Next
         Return Result
     End Function
 
     Function Answer(ByVal Request As HttpListenerRequest) As Byte()
         Dim Page As String = Request.Url.AbsolutePath.ToLowerInvariant()
-        Dim Query = Fields(Request.Url.Query.TrimStart("?"c), True)
+        Dim Query = Fields(Request.Url.Query.TrimStart("?"c), Encoding.UTF8)
         If Request.HttpMethod = "POST" Then
             Dim Body As Byte()
             Using Buffer As New MemoryStream
@@ -69,9 +69,10 @@ Module Site
                 Body = Buffer.ToArray()
             End Using
             ' noteprof.php sel=5 and 6 come in UTF-8, every other form in code page 1256.
-            Dim Sel As String = Fields(Encoding.ASCII.GetString(Body), False)("sel")
+            Dim Sel As String = Fields(Encoding.ASCII.GetString(Body), Encoding.ASCII)("sel")
             Dim Utf8 As Boolean = Page.EndsWith("noteprof.php") AndAlso (Sel = "5" OrElse Sel = "6")
-            Query = Fields(If(Utf8, Encoding.UTF8, Arabic).GetString(Body), False)
+            Dim Code As Encoding = If(Utf8, Encoding.UTF8, Arabic)
+            Query = Fields(Code.GetString(Body), Code)
         End If
         Select Case Page
             Case "/divers/prf_elev.php" : Return Encoding.UTF8.GetBytes(Login(Query))
@@ -103,7 +104,8 @@ Module Site
     End Sub
 
     Function NoteProf(ByVal Query As Dictionary(Of String, String)) As Byte()
-        Dim Classe As String = Query("classe"), Matier As String = Query("matier")
+        Dim Classe As String = Nothing, Matier As String = Nothing
+        Query.TryGetValue("classe", Classe) : Query.TryGetValue("matier", Matier)
         Select Case Query("sel")
             Case "6"
                 Dim Info = Classes.First(Function(C) C(0) = Classe)
