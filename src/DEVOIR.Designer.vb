@@ -31,7 +31,7 @@ Partial Class DEVOIR
         Me.TextBox2 = New System.Windows.Forms.TextBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.WebClient1 = New System.Net.WebClient
-        Me.WebClient2 = New System.Net.WebClient
+        Me.WebClient2 = New WebClientTls
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.Label8 = New System.Windows.Forms.Label
         Me.ComboBox4 = New System.Windows.Forms.ComboBox

@@ -40,7 +40,7 @@ Partial Class HtmlForm
         Me.ComboBox1 = New System.Windows.Forms.ComboBox
         Me.Button2 = New System.Windows.Forms.Button
         Me.Check7 = New System.Windows.Forms.CheckBox
-        Me.WebClient2 = New System.Net.WebClient
+        Me.WebClient2 = New WebClientTls
         Me.Zalnotro3D1 = New System.Windows.Forms.Panel
         Me.Jauge1 = New System.Windows.Forms.ProgressBar
         Me.Label2 = New System.Windows.Forms.Label
