@@ -98,14 +98,14 @@ Public Class DEVOIR
         Label4.Text = ""
         TextBox2.Text = Trim(TextBox2.Text)
         If Len(TextBox2.Text) = 0 Then
-            ERREUR("خطأ", "حدد المحتوى", 16)
+            ERREUR("خطأ", "حدد المحتوى", MsgBoxStyle.Critical)
             Me.TextBox2.Focus()
             Exit Sub
         End If
         ' Modification
         If Val(Button6.Tag) > 0 Then
             If NUMERO <> TABLE1.CurrentRow.Cells(1).Tag Then
-                ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", 16)
+                ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", MsgBoxStyle.Critical)
                 Exit Sub
             End If
             WebClient1.Headers.Clear()
@@ -116,7 +116,7 @@ Public Class DEVOIR
             Me.responseArray = Nothing : ACHAINE1 = ""
             Me.responseArray = WebClient1.UploadData(URL, postArray)
             ACHAINE1 = System.Text.Encoding.Default.GetString(responseArray)
-            If InStr(ACHAINE1, "BINEALI19959", CompareMethod.Text) > 0 Then ERREUR("إرسال", "تم إرسال المعلومات بنجاح", 64) Else ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
+            If InStr(ACHAINE1, "BINEALI19959", CompareMethod.Text) > 0 Then ERREUR("إرسال", "تم إرسال المعلومات بنجاح", MsgBoxStyle.Information) Else ERREUR("إرسال", "تم حصل خطأ أثناء النقل", MsgBoxStyle.Critical)
             ACHAINE1 = ""
             TABLE1.CurrentRow.Cells(1).Value = ComboBox3.Text
             TABLE1.CurrentRow.Cells(2).Value = Me.TextBox2.Text
@@ -140,7 +140,7 @@ Public Class DEVOIR
         ANB3 = InStr(ACHAINE1, "BIEN") + 4
         ANB4 = InStr(ACHAINE1, "ALI598")
         ANB4 = Val(Mid(ACHAINE1, ANB3, ANB4 - ANB3))
-        If ANB4 = 0 Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16) : Ena(True) : Exit Sub
+        If ANB4 = 0 Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", MsgBoxStyle.Critical) : Ena(True) : Exit Sub
         If Val(Button6.Tag) = 0 Then
             ANB3 = 0
             ACHAINE5 = "ex" & NUMERO & ANB4 & "." & ACHAINE2
@@ -167,7 +167,7 @@ Public Class DEVOIR
             End If
         End While
         ANB7 = 0 : GetSizeFill()
-        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16) : Panel2.Visible = False : Ena(True) : Exit Sub
+        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", MsgBoxStyle.Critical) : Panel2.Visible = False : Ena(True) : Exit Sub
         Jauge2.Value = Jauge2.Maximum
         Label4.Text = ""
         WebClient1.Headers.Clear()
@@ -178,7 +178,7 @@ Public Class DEVOIR
         Me.responseArray = Nothing : ACHAINE1 = ""
         Me.responseArray = WebClient1.UploadData(URL, postArray)
         ACHAINE1 = System.Text.Encoding.Default.GetString(responseArray)
-        If InStr(ACHAINE1, "BINEALI19959", CompareMethod.Text) > 0 Then ERREUR("إرسال", "تم إرسال المعلومات بنجاح", 64) Else ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
+        If InStr(ACHAINE1, "BINEALI19959", CompareMethod.Text) > 0 Then ERREUR("إرسال", "تم إرسال المعلومات بنجاح", MsgBoxStyle.Information) Else ERREUR("إرسال", "تم حصل خطأ أثناء النقل", MsgBoxStyle.Critical)
         ACHAINE1 = ""
         Panel1.Visible = False
         Label3.Tag = ""
@@ -344,7 +344,7 @@ Public Class DEVOIR
             Exit Sub
         End If
         If NUMERO <> TABLE1.CurrentRow.Cells(1).Tag Then
-            ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", 16)
+            ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", MsgBoxStyle.Critical)
             Exit Sub
         End If
 
@@ -387,7 +387,7 @@ Public Class DEVOIR
             End If
         End While
         ANB7 = 0 : GetSizeFill()
-        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
+        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", MsgBoxStyle.Critical)
         Jauge2.Value = Jauge2.Maximum
 
         '--------------------------------------------------------------------------------------
@@ -408,7 +408,7 @@ Public Class DEVOIR
         End If
         If Len(Trim(TABLE1.CurrentRow.Cells(4).Value.ToString)) > 0 Then
             If NUMERO <> TABLE1.CurrentRow.Cells(1).Tag Then
-                ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", 16)
+                ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", MsgBoxStyle.Critical)
                 Exit Sub
             End If
         End If
@@ -453,7 +453,7 @@ Public Class DEVOIR
             End If
         End While
         ANB7 = 0 : GetSizeFill()
-        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", 16)
+        If ANB7 <> Jauge2.Maximum Then ERREUR("إرسال", "تم حصل خطأ أثناء النقل", MsgBoxStyle.Critical)
         Jauge2.Value = Jauge2.Maximum
 
         '--------------------------------------------------------------------------------------
@@ -516,9 +516,9 @@ Public Class DEVOIR
                     End If
                 Loop
                 Label4.Text = "100%"
-                ERREUR("تحميل", "تم تحميل موضوع " & PROF1.SaveFile1.FileName & " بنجاح ", 64)
+                ERREUR("تحميل", "تم تحميل موضوع " & PROF1.SaveFile1.FileName & " بنجاح ", MsgBoxStyle.Information)
                 Panel2.Visible = False
-                If Message(4, "فتح", "هل تريد فتح الملف المحمل ؟", MsgBoxStyle.Information, Bouton1.YesBoton) = MsgBoxResult.No Then Exit Sub
+                If Message(MsgBoxStyle.YesNo, "فتح", "هل تريد فتح الملف المحمل ؟", MsgBoxStyle.Information, Bouton1.YesBoton) = MsgBoxResult.No Then Exit Sub
                 ShellExecute(Me.Handle.ToInt32, "open", PROF1.SaveFile1.FileName, "", "", 1)
             Case 4
                 If Len(Trim(TABLE1.CurrentRow.Cells(4).Value.ToString)) = 0 Then Exit Sub
@@ -544,9 +544,9 @@ Public Class DEVOIR
                     End If
                 Loop
                 Label4.Text = "100%"
-                ERREUR("تحميل", "تم تحميل موضوع " & PROF1.SaveFile1.FileName & " بنجاح ", 64)
+                ERREUR("تحميل", "تم تحميل موضوع " & PROF1.SaveFile1.FileName & " بنجاح ", MsgBoxStyle.Information)
                 Panel2.Visible = False
-                If Message(4, "فتح", "هل تريد فتح الملف المحمل ؟", MsgBoxStyle.Information, Bouton1.YesBoton) = MsgBoxResult.No Then Exit Sub
+                If Message(MsgBoxStyle.YesNo, "فتح", "هل تريد فتح الملف المحمل ؟", MsgBoxStyle.Information, Bouton1.YesBoton) = MsgBoxResult.No Then Exit Sub
                 ShellExecute(Me.Handle.ToInt32, "open", PROF1.SaveFile1.FileName, "", "", 1)
         End Select
     End Sub
@@ -598,7 +598,7 @@ Public Class DEVOIR
         End If
         ComboBox4.SelectedIndex = ComboBox1.SelectedIndex
         If NUMERO <> TABLE1.CurrentRow.Cells(1).Tag Then
-            ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", 16)
+            ERREUR("تعديل", "لا يمكنك تعديل ملف هذا الموضوع لأنك لم تضعه في الموقع", MsgBoxStyle.Critical)
             Exit Sub
         End If
         Button3.Visible = False

@@ -43,7 +43,7 @@ Friend Class HtmlForm
         Dim Params As Array
         postArray = System.Text.Encoding.UTF8.GetBytes("sel=6&classe=" & CLASSES.Classe & "&matier=" & CLASSES.Matier & "&code=" & Codenat & "&numprf=" & NUMERO)
         Dim Resp As Byte() = WebClient1.UploadData(URL, postArray)
-        If Resp Is Nothing Then Resp = New Byte() {} : ERREUR("خطأ", "خطأ في الإتصال بالموقع", 16)
+        If Resp Is Nothing Then Resp = New Byte() {} : ERREUR("خطأ", "خطأ في الإتصال بالموقع", MsgBoxStyle.Critical)
         ACHAINE1 = Encoding.Default.GetString(Resp)
         Drray = Split(System.Text.Encoding.UTF8.GetString(Resp), "DFXZ")
         TABLE1.Rows.Clear()
@@ -94,7 +94,7 @@ Friend Class HtmlForm
     End Sub
     Private Sub Command2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command2.Click
         On Error Resume Next
-        If Message(4, "مسح ثم إعادة الجلب", "تؤدي عملية المسح الى حذف النقاط المسجلة ثم تحيين القائمة " & Chr(13) & Chr(10) & "هل تريد أن تواصل ؟", 16, Bouton1.NoBoton) = MsgBoxResult.No Then Exit Sub
+        If Message(MsgBoxStyle.YesNo, "مسح ثم إعادة الجلب", "تؤدي عملية المسح الى حذف النقاط المسجلة ثم تحيين القائمة " & vbCrLf & "هل تريد أن تواصل ؟", MsgBoxStyle.Critical, Bouton1.NoBoton) = MsgBoxResult.No Then Exit Sub
         If ECOLE = 2 Then
             TABLE1.Columns(2).HeaderText = "تط/شف"
             TABLE1.Columns(3).HeaderText = "م.الفروض"
@@ -112,10 +112,10 @@ Friend Class HtmlForm
         URL = Scolarite & "noteprof.php"
         postArray = System.Text.Encoding.UTF8.GetBytes("sel=5&classe=" & CLASSES.Classe & "&matier=" & CLASSES.Matier & "&code=" & Codenat & "&sem=" & ComboBox1.SelectedIndex & "&numprf=" & NUMERO)
         Dim Resp As Byte() = WebClient1.UploadData(URL, postArray)
-        If Resp Is Nothing Then ERREUR("خطأ", "خطأ في الإتصال بالموقع", 16) : Exit Sub
+        If Resp Is Nothing Then ERREUR("خطأ", "خطأ في الإتصال بالموقع", MsgBoxStyle.Critical) : Exit Sub
         ACHAINE1 = Encoding.Default.GetString(Resp)
         ComboBox2_SelectedIndexChanged(ComboBox2, Nothing)
-        ERREUR("جلب", "تم مسح و إعادة جلب التلاميذ", 64)
+        ERREUR("جلب", "تم مسح و إعادة جلب التلاميذ", MsgBoxStyle.Information)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
@@ -123,7 +123,7 @@ Friend Class HtmlForm
         If TABLE1.Rows.Count = 0 Then Exit Sub
         If Button2.Enabled = False Then Exit Sub
         ComboBox2.Enabled = False
-        If Message(4, "إرسال", "هل تريد إرسال النتائج الموقع ؟ ", 64, Bouton1.YesBoton) = MsgBoxResult.No Then
+        If Message(MsgBoxStyle.YesNo, "إرسال", "هل تريد إرسال النتائج الموقع ؟ ", MsgBoxStyle.Information, Bouton1.YesBoton) = MsgBoxResult.No Then
             ComboBox2.Enabled = True
             Exit Sub
         End If
@@ -183,9 +183,9 @@ Friend Class HtmlForm
         Resp = WebClient1.UploadData(URL, postArray)
         ACHAINE1 = Encoding.Default.GetString(Resp)
         If InStr(ACHAINE1, "BIEN1959") > 0 Then
-            ERREUR("النتائج", "تم إرسال النتائج الى الموقع بنجاح", 64)
+            ERREUR("النتائج", "تم إرسال النتائج الى الموقع بنجاح", MsgBoxStyle.Information)
         Else
-            ERREUR("النتائج", "حصل خطأ في إرسال النتائج الى الموقع", 16)
+            ERREUR("النتائج", "حصل خطأ في إرسال النتائج الى الموقع", MsgBoxStyle.Critical)
         End If
         Zalnotro3D1.Visible = False
         ComboBox2.Enabled = True
@@ -201,7 +201,7 @@ Friend Class HtmlForm
         On Error Resume Next
         If e.ColumnIndex > 0 And e.ColumnIndex < 4 Then
             If Val(TABLE1.CurrentCell.Value) > 20 Then
-                ERREUR("خطأ", "لقد أدخلت قيمة أكبر من 20 ستحول الى 0", 16)
+                ERREUR("خطأ", "لقد أدخلت قيمة أكبر من 20 ستحول الى 0", MsgBoxStyle.Critical)
                 TABLE1.CurrentCell.Value = 0
             End If
         End If

@@ -8,19 +8,19 @@ Friend Class INTERNET4
 		On Error Resume Next
 		If Len(Trim(Text1.text)) > 0 Then Text1.text = Val(Text1.text)
 		If Len(Trim(Text1.text)) = 0 Then
-			Call ERREUR("خطأ", "حدد رمز المؤسسة", 16)
+			Call ERREUR("خطأ", "حدد رمز المؤسسة", MsgBoxStyle.Critical)
 			Call GET_FOC(Text1)
 			Exit Sub
 		End If
 		Text2.text = Trim(Text2.text)
 		If Len(Trim(Text2.text)) = 0 Then
-			Call ERREUR("خطأ", "حدد إسم المستخدم", 16)
+			Call ERREUR("خطأ", "حدد إسم المستخدم", MsgBoxStyle.Critical)
 			Call GET_FOC(Text2)
 			Exit Sub
 		End If
 		Text3.text = Trim(Text3.text)
 		If Len(Trim(Text3.text)) = 0 Then
-			Call ERREUR("خطأ", "حدد كلمة المرور", 16)
+			Call ERREUR("خطأ", "حدد كلمة المرور", MsgBoxStyle.Critical)
 			Call GET_FOC(Text3)
 			Exit Sub
 		End If
@@ -31,7 +31,7 @@ Friend Class INTERNET4
 		
 		ANB4 = InStr(1, ACHAINE4, "RIEN1959")
 		If ANB4 > 0 Then
-			Call ERREUR("خطأ", "إسم المستخدم أو كلمة المرور خاطئة", 16)
+			Call ERREUR("خطأ", "إسم المستخدم أو كلمة المرور خاطئة", MsgBoxStyle.Critical)
 			Text1.Focus()
 			Exit Sub
 		Else
@@ -55,7 +55,7 @@ Friend Class INTERNET4
 				CodTetab = Trim(Rray(8).ToString)
 
 				If Len(Trim(AdrIp)) = 0 Then
-					Call ERREUR("خطأ", "تعذر الإتصال بالموقع", 16)
+					Call ERREUR("خطأ", "تعذر الإتصال بالموقع", MsgBoxStyle.Critical)
 					Exit Sub
 				End If
 				PROF1.ComboBox2.Items.Clear()
@@ -75,7 +75,7 @@ Friend Class INTERNET4
 				Me.Close()
 				Me.Dispose()
 			Else
-				Call ERREUR("خطأ", "خطأ في الإتصال بالموقع", 16)
+				Call ERREUR("خطأ", "خطأ في الإتصال بالموقع", MsgBoxStyle.Critical)
 			End If
 		End If
 		PROF1.WebBrowser1.Visible = False

@@ -33,7 +33,7 @@ Module ModGlobal
         MsgBox(Texte, Style, Titre)
     End Sub
 
-    ' Buttons 4 is Yes/No; NoBoton makes No the default button.
+    ' Boutons sets the buttons, as MsgBoxStyle.YesNo; NoBoton makes No the default button.
     Public Function Message(ByVal Boutons As MsgBoxStyle, ByVal Titre As String, ByVal Texte As String, ByVal Style As MsgBoxStyle, ByVal Defaut As Bouton1) As MsgBoxResult
         If Defaut = Bouton1.NoBoton Then Style = Style Or MsgBoxStyle.DefaultButton2
         Return MsgBox(Texte, Boutons Or Style, Titre)
@@ -63,7 +63,7 @@ Module ModGlobal
     ' The chosen file must exist, not be empty and have an extension.
     Public Function TestValidFic(ByVal NomFic As String, ByVal Chemin As String) As Boolean
         If Not IO.File.Exists(Chemin) OrElse FileLen(Chemin) = 0 OrElse InStr(NomFic, ".") = 0 Then
-            ERREUR("خطأ", "الملف المختار غير صالح", 16)
+            ERREUR("خطأ", "الملف المختار غير صالح", MsgBoxStyle.Critical)
             Return False
         End If
         Return True
