@@ -10,7 +10,7 @@ Public Class DEVOIR
 
 #Region "Procedure et fontion"
 
-    Private Sub INTERNET4_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub DEVOIR_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         On Error Resume Next
         Me.Dispose()
     End Sub
@@ -309,7 +309,7 @@ Public Class DEVOIR
         Button4.Top = 2
     End Sub
 
-    Private Sub Button4_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
         On Error Resume Next
         Me.Close()
         Me.Dispose()

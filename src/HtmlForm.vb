@@ -21,7 +21,7 @@ Friend Class HtmlForm
         If ComboBox2.Items.Count > 0 Then ComboBox2.SelectedIndex = 0
     End Sub
 
-    Private Sub INTERNET4_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub HtmlForm_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         On Error Resume Next
         Me.Dispose()
     End Sub
