@@ -42,17 +42,17 @@ Friend Class INTERNET4
 				ACHAINE3 = Mid(ACHAINE4, ANB4, ANB5 - ANB4)
 				Rray = ACHAINE3.Split("F"c)
 				TableRay = Rray
-				NUMERO = Rray(0).ToString
-				PROF1.Label1.Tag = Rray(1).ToString
-				PROF1.Label1.Text = Rray(1).ToString & " -  المادة  " & Rray(2).ToString & "  - مؤسسة العمل  " & Rray(3).ToString & "  -  رمزها    = " & Trim(Rray(5).ToString) & "     **********          " & PROF1.Label2.Text
+				NUMERO = Rray(0)
+				PROF1.Label1.Tag = Rray(1)
+				PROF1.Label1.Text = Rray(1) & " -  المادة  " & Rray(2) & "  - مؤسسة العمل  " & Rray(3) & "  -  رمزها    = " & Trim(Rray(5)) & "     **********          " & PROF1.Label2.Text
 				
-				LYCEE = Rray(3).ToString
-				MATIER = Rray(2).ToString
-				AdrIp = Trim(Rray(4).ToString)
-				Codenat = Val(Trim(Rray(5).ToString))
-				ACADE = Val(Trim(Rray(6).ToString))
-				ECOLE = Val(Trim(Rray(7).ToString))
-				CodTetab = Trim(Rray(8).ToString)
+				LYCEE = Rray(3)
+				MATIER = Rray(2)
+				AdrIp = Trim(Rray(4))
+				Codenat = Val(Trim(Rray(5)))
+				ACADE = Val(Trim(Rray(6)))
+				ECOLE = Val(Trim(Rray(7)))
+				CodTetab = Trim(Rray(8))
 
 				If Len(Trim(AdrIp)) = 0 Then
 					Call ERREUR("خطأ", "تعذر الإتصال بالموقع", MsgBoxStyle.Critical)
@@ -68,7 +68,7 @@ Friend Class INTERNET4
 					TableRay = Rray
 					For ANB2 = 1 To Rray.Length - 1
 						Dim tmpArray() As String = Split(Rray(ANB2), "F")
-						PROF1.ComboBox2.Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem(tmpArray(0).ToString & "  المادة  " & tmpArray(1).ToString, CInt(tmpArray(2))))
+						PROF1.ComboBox2.Items.Add(New Microsoft.VisualBasic.Compatibility.VB6.ListBoxItem(tmpArray(0) & "  المادة  " & tmpArray(1), CInt(tmpArray(2))))
 					Next ANB2
 					If PROF1.ComboBox2.Items.Count > 0 Then PROF1.ComboBox2.SelectedIndex = 0
 				End If
