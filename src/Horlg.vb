@@ -10,15 +10,14 @@ Public Class Horlg
         ' Draws at most once per new second, so polling faster costs nothing.
         ' One reading of the clock, so that hour, minute and second agree.
         Dim Instant As Date = Now
-        If Orlg1 = Val(Support.Format(Instant.Second, "00")) Then : Exit Sub : End If
-        Orlg1 = Val(Support.Format(Instant.Second, "00"))
+        If Orlg1 = Instant.Second Then : Exit Sub : End If
+        Orlg1 = Instant.Second
         If Pic.Image IsNot Nothing Then Pic.Image.Dispose()
         Pic.Image = My.Resources.noir
         Indice = WhitDigit : X1 = 0 : X2 = 0
         '#######  Hear #######
         Dim Hr As String = Support.Format(Instant.Hour, "00")
         Dim Val1 As Integer = Mid$(Hr, 1, 1) : SetDigit(Val1, Indice * 0, Indice, Pic)
-        SetDigit(Val1, Indice * 0, Indice, Pic)
         ' Strip index 11 is drawn between groups; X1 shifts later slots left to close gaps.
         Val1 = Mid$(Hr, 2, 1) : SetDigit(Val1, Indice * 1, Indice, Pic) : X2 = 3 : X1 = 2 : SetDigit(11, Indice * 2, Indice, Pic)
         '################
@@ -44,7 +43,7 @@ Public Class Horlg
             DD.Height = Bleu.Height
         End Using
         ' rouge1 for seconds 0–20, vert for 21–40, bleu otherwise.
-        Select Case Val(Support.Format(Now.Second, "00"))
+        Select Case Now.Second
             Case 0 To 20
                 DD.Image = My.Resources.rouge1
             Case 21 To 40

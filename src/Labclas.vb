@@ -22,7 +22,7 @@ Public Class Labclas
     Private Sub TrLab(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
         On Error Resume Next
         ' Cadr2 is passed before Cadr1; drawing errors are ignored.
-        CADRE.GetLabelBarre(sender, e, Grds, Val(sender.Height), IndexPaint, ColorBord1, ColorBord2, Cadr2, Cadr1)
+        CADRE.GetLabelBarre(sender, e, Grds, sender.Height, IndexPaint, ColorBord1, ColorBord2, Cadr2, Cadr1)
     End Sub
 
     Public Sub SetLabText(ByVal Text As String)
